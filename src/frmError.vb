@@ -1,0 +1,28 @@
+''' <summary>
+''' Asks the user to confirm. returnClick is 1 after Okay and 2 after Cancel; Escape closes without
+''' setting it.
+''' </summary>
+Public Class frmError
+    Public Shared returnClick As Integer
+
+    Public Sub me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+        If e.KeyChar = Chr(27) Then
+            e.Handled = True
+            Me.Close()
+        End If
+    End Sub
+
+    Private Sub btnOkay_Click(sender As Object, e As EventArgs) Handles btnOkay.Click
+        returnClick = 1
+        Me.Close()
+    End Sub
+
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+        returnClick = 2
+        Me.Close()
+    End Sub
+
+    Private Sub frmError_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Location = New Point(0, 0)
+    End Sub
+End Class
