@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Builds the program, the stand-ins and the tests, starts the SQL Server stand-in (fresh catalogs)
-# and a virtual desktop when none is running, then runs the tests under Mono. See README.md.
+# and a virtual desktop with a window manager when none is running, then runs the tests under
+# Mono. See README.md.
 set -eu
 here=$(cd "$(dirname "$0")" && pwd)
 dotnet build "$here/tests/ObbeVan.Tests/ObbeVan.Tests.vbproj" -nologo -v q
@@ -14,6 +15,8 @@ for _ in $(seq 100); do (exec 3<>/dev/tcp/127.0.0.1/43279) 2>/dev/null && break;
 if [ -z "${DISPLAY:-}" ]; then
   Xvfb :77 -screen 0 1280x1024x24 > /dev/null 2>&1 & xvfb=$!
   export DISPLAY=:77
+  sleep 1
+  openbox > /dev/null 2>&1 &
   sleep 1
 fi
 runner=$(find ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48 -name xunit.console.exe)
