@@ -12,6 +12,7 @@ dotnet "$here/stubs/SqlServer/bin/Debug/net10.0/SqlServer.dll" "$here/src/Databa
 server=$!
 trap 'kill $server 2>/dev/null; [ -n "${xvfb:-}" ] && kill $xvfb 2>/dev/null; true' EXIT
 for _ in $(seq 100); do (exec 3<>/dev/tcp/127.0.0.1/43279) 2>/dev/null && break; sleep 0.2; done
+kill -0 $server 2>/dev/null || { cat "$data/sqlserver.log"; echo "The SQL Server stand-in did not start (is another one running?)"; exit 1; }
 if [ -z "${DISPLAY:-}" ]; then
   Xvfb :77 -screen 0 1280x1024x24 > /dev/null 2>&1 & xvfb=$!
   export DISPLAY=:77

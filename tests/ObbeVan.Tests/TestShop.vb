@@ -18,6 +18,7 @@ Public Module TestShop
 
     Sub New()
         Directory.CreateDirectory(Settings)
+        File.Copy(Path.Combine(Path.GetDirectoryName(GetType(TestShop).Assembly.Location), "beeper.wav"), Path.Combine(Settings, "beeper.wav"))
         Directory.SetCurrentDirectory(Folder)
     End Sub
 
@@ -123,6 +124,13 @@ Public Module TestShop
         form.Hide()
         form.Dispose()
         Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Clicks a control that has no PerformClick, such as a PictureBox, as the mouse does.
+    ''' </summary>
+    Public Sub ClickOn(control As Control)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
     Public Sub PumpUntil(done As Func(Of Boolean), Optional seconds As Integer = 20)

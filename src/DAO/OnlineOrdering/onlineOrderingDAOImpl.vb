@@ -1218,7 +1218,7 @@ Namespace DAO.OnlineOrdering
                     ElseIf reader("t_paid").ToString().ToUpper() = "ACCOUNT" Then
                         accountAmount = reader("orderTotal")
                     Else
-                        creditAmount = reader("orderTotal")
+                        creditAmount += reader("orderTotal")
                     End If
                 End While
             Catch ex As Exception
