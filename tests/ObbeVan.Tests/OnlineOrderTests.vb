@@ -180,6 +180,15 @@ Public Class OnlineOrderTests
     End Sub
 
     <Fact>
+    Public Sub ADeliveryDueFromNoonIsMarkedPm()
+        Dim dao = DaoFor(25204)
+        ' Placed 11:40 in the shop (UTC+10), so due 35 minutes later at 12:15.
+        Dim orderID = PutOrder(25204, 10, delivery:=1, placedUtc:=Date.UtcNow.Date.AddHours(1).AddMinutes(40))
+        dao.downloadNewOrders()
+        Assert.EndsWith(" at 12:15 PM", CStr(Sql(Online, "select t_eta from onlineOrdersElrodexIntegration where onlineOrderID = @p0", orderID)))
+    End Sub
+
+    <Fact>
     Public Sub TheReceiptWrapsLongLinesRoundsPricesAndShowsDeliveryDiscountAndGst()
         Dim dao = DaoFor(25203)
         Dim orderID = PutOrder(25203, 33, delivery:=1, discount:=2,

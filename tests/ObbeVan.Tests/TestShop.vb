@@ -52,14 +52,14 @@ Public Module TestShop
     End Function
 
     ''' <summary>
-    ''' Puts an online order for the store into DalviVia, placed now: one item a (product, qty,
+    ''' Puts an online order for the store into DalviVia, placed now or at placedUtc: one item a (product, qty,
     ''' price) triple, the customer, delivery address and payment card (Nothing pays by account).
     ''' </summary>
-    Public Function PutOrder(store As Integer, total As Double, Optional card As String = "VISA", Optional delivery As Integer = 0, Optional discount As Double = 0, Optional note As String = "", Optional items As Object() = Nothing) As Integer
+    Public Function PutOrder(store As Integer, total As Double, Optional card As String = "VISA", Optional delivery As Integer = 0, Optional discount As Double = 0, Optional note As String = "", Optional items As Object() = Nothing, Optional placedUtc As Date? = Nothing) As Integer
         Dim orderID = NewOrderID()
         Sql(Online, "insert into users (t_userID, t_name, t_mobile, t_email) values (@p0, @p1, @p2, @p3)", orderID, "Cust" & orderID, "0411 444 555", "c@example.com")
         Sql(Online, "insert into userAddress (t_userID, t_deliveryApp, t_deliveryStreet, t_deliverySuburb, t_deliveryPostcode, t_deliveryState) values (@p0, @p1, @p2, @p3, @p4, @p5)", orderID, "2", "10 River Road", "Milton", "4064", "QLD")
-        Sql(Online, "insert into orders (t_orderID, t_storeID, t_customerID, t_delivery, t_total, t_discount, t_deliveryFee, t_date, t_note) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)", orderID, store, orderID, delivery, total, discount, If(delivery = 1, 5.0, 0.0), Date.UtcNow, note)
+        Sql(Online, "insert into orders (t_orderID, t_storeID, t_customerID, t_delivery, t_total, t_discount, t_deliveryFee, t_date, t_note) values (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)", orderID, store, orderID, delivery, total, discount, If(delivery = 1, 5.0, 0.0), If(placedUtc, Date.UtcNow), note)
         items = If(items, New Object() {"Pad Thai", 1, total})
         For i = 0 To items.Length - 1 Step 3
             Sql(Online, "insert into orderItems (t_uniqueID, t_orderID, t_qty, t_productID, t_product, t_priceInc) values (@p0, @p1, @p2, @p3, @p4, @p5)", i + 1, orderID, items(i + 1), i + 1, items(i), items(i + 2))
@@ -124,6 +124,9 @@ Public Module TestShop
         form.Hide()
         form.Dispose()
         Application.DoEvents()
+        ' Finalizers that reach X run now, while the display is still open, not at exit.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 
     ''' <summary>

@@ -85,7 +85,7 @@ Namespace DAO.OnlineOrdering
                             online.t_preorderProperty = reader("t_preorder")
                             '3- eta time:
                             Dim theType As String = "AM"
-                            If online.t_delivery_hourProperty > 12 Then theType = "PM"
+                            If online.t_delivery_hourProperty >= 12 Then theType = "PM"
                             Dim myMonth As String = online.t_delivery_monthProperty
                             Dim myDay As String = online.t_delivery_dayProperty
                             If myMonth.Length = 1 Then myMonth = "0" & myMonth
