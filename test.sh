@@ -20,5 +20,5 @@ if [ -z "${DISPLAY:-}" ]; then
   openbox > /dev/null 2>&1 &
   sleep 1
 fi
-runner=$(find ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48 -name xunit.console.exe)
+runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 MONO_IOMAP=all LANG=en_AU.UTF-8 TZ=Australia/Brisbane mono "$runner" "$here/tests/ObbeVan.Tests/bin/Debug/net48/ObbeVan.Tests.dll" -parallel none -noappdomain "$@"
