@@ -289,7 +289,7 @@ Public Class Session
                 Using command = db.CreateCommand()
                     command.CommandText = statement
                     For Each p In parameters
-                        If statement.IndexOf(p.ParameterName, StringComparison.OrdinalIgnoreCase) >= 0 Then command.Parameters.Add(New SqliteParameter(p.ParameterName, p.Value))
+                        command.Parameters.Add(New SqliteParameter(p.ParameterName, p.Value))
                     Next
                     Using reader = command.ExecuteReader()
                         If reader.FieldCount = 0 Then
