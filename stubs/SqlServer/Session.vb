@@ -380,47 +380,34 @@ Public Class Session
             tokens.Write(CByte(&HD1))
             For i = 0 To row.Length - 1
                 Dim value = row(i)
-                Dim isNull = value Is Nothing OrElse TypeOf value Is DBNull
+                If value Is Nothing OrElse TypeOf value Is DBNull Then
+                    ' A PLP null for nvarchar(max), a zero length for the others.
+                    If types(i) = ColumnType.Text Then tokens.Write(&HFFFFFFFFFFFFFFFFUL) Else tokens.Write(CByte(0))
+                    Continue For
+                End If
                 Select Case types(i)
-                    Case ColumnType.Int32, ColumnType.Int64
-                        If isNull Then
-                            tokens.Write(CByte(0))
-                        ElseIf types(i) = ColumnType.Int32 Then
-                            tokens.Write(CByte(4))
-                            tokens.Write(Convert.ToInt32(value, CultureInfo.InvariantCulture))
-                        Else
-                            tokens.Write(CByte(8))
-                            tokens.Write(Convert.ToInt64(value, CultureInfo.InvariantCulture))
-                        End If
+                    Case ColumnType.Int32
+                        tokens.Write(CByte(4))
+                        tokens.Write(Convert.ToInt32(value, CultureInfo.InvariantCulture))
+                    Case ColumnType.Int64
+                        tokens.Write(CByte(8))
+                        tokens.Write(Convert.ToInt64(value, CultureInfo.InvariantCulture))
                     Case ColumnType.Float
-                        If isNull Then
-                            tokens.Write(CByte(0))
-                        Else
-                            tokens.Write(CByte(8))
-                            tokens.Write(Convert.ToDouble(value, CultureInfo.InvariantCulture))
-                        End If
+                        tokens.Write(CByte(8))
+                        tokens.Write(Convert.ToDouble(value, CultureInfo.InvariantCulture))
                     Case ColumnType.DateTime
-                        If isNull Then
-                            tokens.Write(CByte(0))
-                        Else
-                            Dim d = ToDate(value).Value
-                            Dim sinceMidnight = d - d.Date
-                            tokens.Write(CByte(8))
-                            tokens.Write(CInt((d.Date - New Date(1900, 1, 1)).TotalDays))
-                            tokens.Write(CUInt(Math.Round(sinceMidnight.TotalMilliseconds * 3 / 10)))
-                        End If
+                        Dim d = ToDate(value).Value
+                        tokens.Write(CByte(8))
+                        tokens.Write(CInt((d.Date - New Date(1900, 1, 1)).TotalDays))
+                        tokens.Write(CUInt(Math.Round((d - d.Date).TotalMilliseconds * 3 / 10)))
                     Case ColumnType.Text
-                        If isNull Then
-                            tokens.Write(&HFFFFFFFFFFFFFFFFUL)
-                        Else
-                            Dim bytes = Encoding.Unicode.GetBytes(Convert.ToString(value, CultureInfo.InvariantCulture))
-                            tokens.Write(CULng(bytes.Length))
-                            If bytes.Length > 0 Then
-                                tokens.Write(bytes.Length)
-                                tokens.Write(bytes)
-                            End If
-                            tokens.Write(0)
+                        Dim bytes = Encoding.Unicode.GetBytes(Convert.ToString(value, CultureInfo.InvariantCulture))
+                        tokens.Write(CULng(bytes.Length))
+                        If bytes.Length > 0 Then
+                            tokens.Write(bytes.Length)
+                            tokens.Write(bytes)
                         End If
+                        tokens.Write(0)
                 End Select
             Next
         Next
