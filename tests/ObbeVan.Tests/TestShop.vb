@@ -122,6 +122,8 @@ Public Module TestShop
     Public Sub CloseMain(form As frmMain)
         StopPolling(form)
         form.Hide()
+        ' Mono's NotifyIcon does not join the form's container, so the form's Dispose leaves it.
+        form.carTray.Dispose()
         form.Dispose()
         Application.DoEvents()
         ' Finalizers that reach X run now, while the display is still open, not at exit.
