@@ -424,15 +424,14 @@ Public Class Session
     End Function
 
     Private Shared Sub WriteError(tokens As BinaryWriter, number As Integer, text As String)
-        Dim server = "RENROVIA"
         tokens.Write(CByte(&HAA))
-        tokens.Write(CUShort(4 + 1 + 1 + 2 + text.Length * 2 + 1 + server.Length * 2 + 1 + 4))
+        tokens.Write(CUShort(4 + 1 + 1 + 2 + text.Length * 2 + 1 + InstanceName.Length * 2 + 1 + 4))
         tokens.Write(number)
         tokens.Write(CByte(1))
         tokens.Write(CByte(16))
         tokens.Write(CUShort(text.Length))
         tokens.Write(Encoding.Unicode.GetBytes(text))
-        WriteBVarChar(tokens, server)
+        WriteBVarChar(tokens, InstanceName)
         WriteBVarChar(tokens, "")
         tokens.Write(1)
     End Sub
