@@ -19,4 +19,4 @@ csharp -e "var k = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(\"Software
 cp "$here/src/Settings/DalviVia.txt" "$here/src/Settings/beeper.wav" "$work/C:/ElrodexPOS/DalviVia/"
 cd "$work"
 [ "${1:-}" = "--setup-only" ] && exit 0
-MONO_IOMAP=all LANG=en_AU.UTF-8 TZ=Australia/Brisbane exec mono "$here/src/bin/Debug/net48/ObbeVan.exe"
+MONO_IOMAP=all LANG=en_AU.UTF-8 TZ=Australia/Brisbane ALSA_CONFIG_PATH="$here/stubs/SoundCard/asound.conf" exec mono "$here/src/bin/Debug/net48/ObbeVan.exe"

@@ -21,4 +21,4 @@ if [ -z "${DISPLAY:-}" ]; then
   sleep 1
 fi
 runner=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
-MONO_IOMAP=all LANG=en_AU.UTF-8 TZ=Australia/Brisbane mono "$runner" "$here/tests/ObbeVan.Tests/bin/Debug/net48/ObbeVan.Tests.dll" -parallel none -noappdomain "$@"
+MONO_IOMAP=all LANG=en_AU.UTF-8 TZ=Australia/Brisbane ALSA_CONFIG_PATH="$here/stubs/SoundCard/asound.conf" mono "$runner" "$here/tests/ObbeVan.Tests/bin/Debug/net48/ObbeVan.Tests.dll" -parallel none -noappdomain "$@"
