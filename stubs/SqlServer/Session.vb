@@ -34,6 +34,7 @@ Public Class Session
                     Case &H10 : Send(Login(message))
                     Case &H1 : Send(Execute(Encoding.Unicode.GetString(message, HeadersLength(message), message.Length - HeadersLength(message)), New List(Of SqliteParameter), False))
                     Case &H3 : Send(Rpc(message))
+                    Case &HE : Send(TransactionRequest(message))
                     Case &H6 : Send(DoneToken(&HFD, DoneAttention, 0, 0))
                     Case Else : Send(DoneToken(&HFD, 0, 0, 0))
                 End Select
@@ -317,6 +318,32 @@ Public Class Session
     End Function
 
     ''' <summary>
+    ''' A transaction manager request: begin (5), commit (7) or rollback (8) of the connection's
+    ''' one local transaction, answered with the ENVCHANGE that names its descriptor.
+    ''' </summary>
+    Private Function TransactionRequest(message As Byte()) As Byte()
+        Dim tokens As New BinaryWriter(New MemoryStream, Encoding.Unicode)
+        Dim request = BitConverter.ToUInt16(message, HeadersLength(message))
+        Dim statement = If(request = 5, "BEGIN", If(request = 7, "COMMIT", If(request = 8, "ROLLBACK", "")))
+        Dim descriptor = BitConverter.GetBytes(1L)
+        Dim failed = False
+        Try
+            If statement <> "" Then
+                Using command = db.CreateCommand()
+                    command.CommandText = statement
+                    command.ExecuteNonQuery()
+                End Using
+                If request = 5 Then WriteEnvChange(tokens, 8, descriptor, {}) Else WriteEnvChange(tokens, If(request = 7, CByte(9), CByte(10)), {}, descriptor)
+            End If
+        Catch ex As SqliteException
+            WriteError(tokens, 50000 + ex.SqliteErrorCode, ex.Message)
+            failed = True
+        End Try
+        tokens.Write(DoneToken(&HFD, If(failed, DoneError, CShort(0)), 0, 0))
+        Return Written(tokens)
+    End Function
+
+    ''' <summary>
     ''' COLMETADATA and one ROW token a row. A column's type is its declared type where the
     ''' schema gives one (int and bit as integers; money, decimal and float as floats; datetime;
     ''' text as nvarchar), else what its values hold.
@@ -442,6 +469,16 @@ Public Class Session
         tokens.Write(type)
         WriteBVarChar(tokens, newValue)
         WriteBVarChar(tokens, oldValue)
+    End Sub
+
+    Private Shared Sub WriteEnvChange(tokens As BinaryWriter, type As Byte, newValue As Byte(), oldValue As Byte())
+        tokens.Write(CByte(&HE3))
+        tokens.Write(CUShort(1 + 1 + newValue.Length + 1 + oldValue.Length))
+        tokens.Write(type)
+        tokens.Write(CByte(newValue.Length))
+        tokens.Write(newValue)
+        tokens.Write(CByte(oldValue.Length))
+        tokens.Write(oldValue)
     End Sub
 
     Private Shared Sub WriteBVarChar(tokens As BinaryWriter, text As String)

@@ -427,7 +427,11 @@ Namespace DAO.OnlineOrdering
             command.Connection = onlineDatabaseIntegration
             Try
                 onlineDatabaseIntegration.Open()
+                ' One transaction for the batch: a statement that fails undoes those before it when
+                ' the connection closes, so 0 means nothing went in.
+                command.Transaction = onlineDatabaseIntegration.BeginTransaction()
                 nRowsAffected = command.ExecuteNonQuery
+                command.Transaction.Commit()
             Catch ex As SqlClient.SqlException
             Finally
                 command.Connection.Close()
