@@ -177,6 +177,29 @@ Public Class OnlineOrderTests
         Assert.Contains("came through twice", message())
         Assert.Equal(1, Count(Online, "onlineOrdersElrodexIntegration", "onlineOrderID", orderID))
         Assert.Equal(0, Count(Online, "onlineOrdersElrodexIntegration", "onlineOrderID", second))
+        ' The copied order is now set processed online, so the next poll takes the other.
+        Assert.Equal(1, CInt(Sql(Online, "select t_isProcessedInStore from orders where t_orderID = @p0", orderID)))
+        dao.downloadNewOrders()
+        Assert.Equal(1, Count(Online, "onlineOrdersElrodexIntegration", "onlineOrderID", orderID))
+        Assert.Equal(1, Count(Online, "onlineOrdersElrodexIntegration", "onlineOrderID", second))
+    End Sub
+
+    <Fact>
+    Public Sub ABatchWithARowThatCannotBeReadIsLoggedAndLeftWholeForTheNextPoll()
+        Dim dao = DaoFor(25205)
+        Dim first = PutOrder(25205, 15)
+        Dim unpaid = PutOrder(25205, 9)
+        Sql(Online, "delete from orderPayment where t_orderID = @p0", unpaid)
+        Dim before = Logs().Length
+        dao.downloadNewOrders()
+        Assert.Contains("10- Error: ", Logs().Substring(before))
+        Assert.Equal(0, Count(Online, "onlineOrdersElrodexIntegration", "onlineOrderID", first))
+        Assert.Equal(0, CInt(Sql(Online, "select t_isProcessedInStore from orders where t_orderID = @p0", first)))
+
+        Sql(Online, "insert into orderPayment (t_orderID, t_card) values (@p0, 'VISA')", unpaid)
+        dao.downloadNewOrders()
+        Assert.Equal(1, Count(Online, "onlineOrdersElrodexIntegration", "onlineOrderID", first))
+        Assert.Equal(1, Count(Online, "onlineOrdersElrodexIntegration", "onlineOrderID", unpaid))
     End Sub
 
     <Fact>

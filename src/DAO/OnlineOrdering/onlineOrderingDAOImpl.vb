@@ -193,7 +193,9 @@ Namespace DAO.OnlineOrdering
                         lastID = reader("t_orderID")
                     End While
                 Catch ex As Exception
-                    'dummy
+                    ' A row that can't be read ends the whole batch, logged below, so no order goes in
+                    ' with only some of its items; the next poll reads it again.
+                    Throw
                 Finally
                     command.Connection.Close()
                 End Try
@@ -216,7 +218,12 @@ Namespace DAO.OnlineOrdering
                     Dim doStop As Integer
 
                     For i As Integer = 0 To onlineOrders.Count - 1
-                        If checkIfOrderIDinDatabase(onlineOrders(i).onlineOrderIDProperty) > 0 Then doStop = 1
+                        If checkIfOrderIDinDatabase(onlineOrders(i).onlineOrderIDProperty) > 0 Then
+                            doStop = 1
+                            ' Copied on an earlier poll whose online update failed: set it processed
+                            ' now, so the next poll no longer fetches it and takes the rest.
+                            updateOnline(New List(Of Integer) From {onlineOrders(i).onlineOrderIDProperty})
+                        End If
                     Next
 
                     If doStop = 0 Then
