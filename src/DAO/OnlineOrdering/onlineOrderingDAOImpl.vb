@@ -1019,7 +1019,7 @@ Namespace DAO.OnlineOrdering
                 reader = command.ExecuteReader()
                 While reader.Read()
                     Dim itemDTO As DTO.Order.orderItemsDTO = New DTO.Order.orderItemsDTO
-                    itemDTO.t_dscaProperty = reader("t_product") & vbCrLf & reader("t_productExtras").ToString.Replace("<br>", vbCrLf).Replace("'", "''")
+                    itemDTO.t_dscaProperty = reader("t_product") & vbCrLf & reader("t_productExtras").ToString.Replace("<br>", vbCrLf)
                     itemDTO.t_amtaProperty = reader("t_productPrice") + reader("t_productExtrasPrice")
                     itemDTO.t_qanaProperty = reader("t_qty")
                     listOrderItems.Add(itemDTO)
