@@ -360,7 +360,7 @@ Partial Public Class frmMain
       ' The print helper takes its lines from this shared property, so it must be set just before
       ' printReceipt_Kitchen is called.
       Common.doPrint.printReceipt_DTO = receiptDcol
-      Common.doPrint.printReceipt_Kitchen(GOTPrinterID)
+      If Common.doPrint.printReceipt_Kitchen(GOTPrinterID) = 0 Then Exit Sub
     ElseIf theIndex = 2 Then
       Dim whichLabel As New Label
       Dim GOTPrinterID As Integer
@@ -377,7 +377,7 @@ Partial Public Class frmMain
       receiptDcol.Add(receiptDt)
 
       Common.doPrint.printReceipt_DTO = receiptDcol
-      Common.doPrint.printReceipt_Kitchen(GOTPrinterID)
+      If Common.doPrint.printReceipt_Kitchen(GOTPrinterID) = 0 Then Exit Sub
 
     ElseIf theIndex = 3 Then
       Dim whichLabel As New Label
@@ -395,7 +395,7 @@ Partial Public Class frmMain
       receiptDcol.Add(receiptDt)
 
       Common.doPrint.printReceipt_DTO = receiptDcol
-      Common.doPrint.printReceipt_Kitchen(GOTPrinterID)
+      If Common.doPrint.printReceipt_Kitchen(GOTPrinterID) = 0 Then Exit Sub
     ElseIf theIndex = 4 Then
       Dim whichLabel As New Label
       Dim GOTPrinterID As Integer
@@ -412,11 +412,11 @@ Partial Public Class frmMain
       receiptDcol.Add(receiptDt)
 
       Common.doPrint.printReceipt_DTO = receiptDcol
-      Common.doPrint.printReceipt_Kitchen(GOTPrinterID)
+      If Common.doPrint.printReceipt_Kitchen(GOTPrinterID) = 0 Then Exit Sub
 
     End If
-    ' The order is marked printed only after the print call returns. If printing throws, this line
-    ' is not reached and the order is not marked.
+    ' The order is marked printed only after the docket went out. If printing failed, the Exit Sub
+    ' above leaves it unmarked, and the next refresh prints it again.
     doSetPrinted.setOrderAsPrinted(orderID)
     'update local DB
     If Common.Constants.isSQLInstalled = 1 Then

@@ -10,6 +10,7 @@ Imports System.Text
 Namespace CrystalDecisions.CrystalReports.Engine
 
     Public Class ReportDocument
+        Implements IDisposable
         Public ReadOnly Property ReportDefinition As New ReportDefinition
         Public ReadOnly Property DataDefinition As New DataDefinition
         Public ReadOnly Property PrintOptions As New PrintOptions
@@ -46,6 +47,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
             For copy = 1 To nCopies
                 File.AppendAllText(Path.Combine("printers", printer & ".txt"), docket.ToString)
             Next
+        End Sub
+
+        ''' <summary>
+        ''' Ends the report's print job: the engine frees what the job held; here, its rows.
+        ''' </summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+            dataSource = New Object() {}
         End Sub
     End Class
 

@@ -66,6 +66,24 @@ Public Class OnlineOrderTests
     End Sub
 
     <Fact>
+    Public Sub ADocketThatFailsToPrintIsLeftUnprintedAndPrintedOnTheNextRefresh()
+        ' Store 25039's items go to printer 0, FOH, alone.
+        Dim form = StartService(25039)
+        Dim orderID = PutOrder(25039, 10)
+        ' A folder in the way of the FOH printer's file: its print fails.
+        Dim foh = Path.Combine(Folder, "printers", "FOH.txt")
+        Directory.CreateDirectory(foh)
+        form.openMeLogin()
+        Assert.Equal(0, CInt(Sql(Online, "select t_isProcessedInStore from onlineOrdersElrodexIntegration where onlineOrderID = @p0", orderID)))
+
+        Directory.Delete(foh)
+        form.openMeLogin()
+        Assert.Contains("Order ID#: " & orderID, Printed("FOH"))
+        Assert.Equal(1, CInt(Sql(Online, "select t_isProcessedInStore from onlineOrdersElrodexIntegration where onlineOrderID = @p0", orderID)))
+        CloseMain(form)
+    End Sub
+
+    <Fact>
     Public Sub PagingMovesByFourOnlyWhileBoxFourIsFilledAndNeverBelowTheStart()
         Dim first = PutOrder(25103, 10)
         PutOrder(25103, 11)

@@ -33,7 +33,6 @@ Public Class PrintTests
     <InlineData(0, "FOH")>
     <InlineData(2, "PIZZA")>
     <InlineData(7, "E")>
-    <InlineData(-1, "default")>
     <InlineData(9, "default")>
     Public Sub EachPrinterIDGoesToItsPrinter(printerID As Integer, printer As String)
         Setup()
@@ -50,10 +49,12 @@ Public Class PrintTests
         Assert.Contains("1* Rice", Printed("default"))
     End Sub
 
-    <Fact>
-    Public Sub AnEmptyDocketPrintsNothing()
+    <Theory>
+    <InlineData("", 1)>
+    <InlineData("1* Rice", -1)>
+    Public Sub AnEmptyDocketOrPrinterMinusOnePrintsNothing(line As String, printerID As Integer)
         Setup()
-        PrintDocket("", 1)
+        PrintDocket(line, printerID)
         Assert.False(Directory.Exists(Path.Combine(Folder, "printers")))
     End Sub
 
