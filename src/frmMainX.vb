@@ -274,8 +274,8 @@ Partial Public Class frmMain
             opendrawer()
         End If
 
-        ' Detect if there is change needed
-        If CDbl(txtChange.Text) > 0 Then
+        ' Detect if there is change needed; a cancel (0) makes no sale, so no change is due
+        If doOpenOrNot = 1 And CDbl(txtChange.Text) > 0 Then
 
             'Show the amount of change needed
             frmChangeDue.lblInformation.Text = "Change Due: " & txtChange.Text
@@ -338,8 +338,10 @@ Partial Public Class frmMain
         ' redisplay. clearPay_i and doLoadPayDalviVia reset the count.
         DotEntered_i += 1
         If DotEntered_i = 1 Then
+            ' A point pressed first starts the entry as "0.", a number the note and coin buttons
+            ' can add to.
+            If theLabel_i = "" Then theLabel_i = "0"
             theLabel_i &= "."
-            ' A bare "." cannot be converted, so the amount stays as it was until a digit follows.
             If theLabel_i <> "." Then AmountEntered_i = CDbl(theLabel_i)
         End If
         makeDouble_i()
@@ -470,8 +472,8 @@ Partial Public Class frmMain
             theLabel_i = theLabel_i + 5
         End If
 
-        ' Once the rounded change is zero or more, a note press completes the cash sale.
-        ' btnCash_i_Click still compares the unrounded amount with the order total before closing.
+        ' Once the rounded change is zero or more, a note press completes the cash sale, and
+        ' btnCash_i_Click closes it on that same rounded change.
         AmountEntered_i = CDbl(theLabel_i)
         makeDouble_i()
 
@@ -797,8 +799,9 @@ Partial Public Class frmMain
         ' dialog appears.
         If AmountEntered_i = 0 Then AmountEntered_i = orderTotal_i
 
-        ' A short payment leaves the pay panel open.
-        If AmountEntered_i >= orderTotal_i Then
+        ' A short payment leaves the pay panel open. Short is judged on the change rounded to five
+        ' cents, so tendering the rounded amount due shown on the panel pays the order.
+        If AmountEntered_i >= orderTotal_i Or CDbl(txtChange.Text) >= 0 Then
             doHidePayDalviVia(1)
         End If
     End Sub

@@ -25,14 +25,28 @@ Public Class PayTests
         Assert.Equal("$0.00", form.txtAmountEntered_i.Text)
         Assert.Equal("$12.37", form.txtTotal_i.Text)
 
-        form.btn10Dollars_i.PerformClick()
-        ClickOn(form.btn2Dollars_i)
-        Assert.Equal(New Point(200, 6), form.inner_PayDalviVia.Location)
+        ' A point pressed first, then a note.
+        form.btn_Dot_i.PerformClick()
+        form.btn5Dollars_i.PerformClick()
+        Assert.Equal("$5.00", form.txtAmountEntered_i.Text)
+        form.btnClearLast_i.PerformClick()
+
+        ' More than the total entered, then Cancel: no sale, so no change is due.
         Dim changeDue As String = Nothing
         AnswerDialog(Of frmChangeDue)(Sub(dialog)
                                           changeDue = dialog.lblInformation.Text
                                           dialog.btnOkay.PerformClick()
                                       End Sub)
+        form.btn_2_i.PerformClick()
+        form.btn_0_i.PerformClick()
+        form.btnCancelPayTakeaway_i.PerformClick()
+        Assert.Null(changeDue)
+        Assert.Equal(New Point(5000, 5000), form.inner_PayDalviVia.Location)
+
+        form.btnInvoice1.PerformClick()
+        form.btn10Dollars_i.PerformClick()
+        ClickOn(form.btn2Dollars_i)
+        Assert.Equal(New Point(200, 6), form.inner_PayDalviVia.Location)
         ClickOn(form.btn50Cents_i)
         Assert.Equal("Change Due: $0.15", changeDue)
         Assert.Equal(Color.White, form.txtChange.BackColor)
@@ -40,10 +54,14 @@ Public Class PayTests
         Assert.Equal(New Point(200, 6), form.inner_OnlineLogs.Location)
 
         form.btnInvoice1.PerformClick()
-        form.btnCancelPayTakeaway_i.PerformClick()
+        form.btnCash_i.PerformClick()
         Assert.Equal(New Point(5000, 5000), form.inner_PayDalviVia.Location)
 
+        ' Exactly the rounded amount due, $12.35, pays the $12.37 order.
         form.btnInvoice1.PerformClick()
+        For Each key In {form.btn_1_i, form.btn_2_i, form.btn_Dot_i, form.btn_3_i, form.btn_5_i}
+            key.PerformClick()
+        Next
         form.btnCash_i.PerformClick()
         Assert.Equal(New Point(5000, 5000), form.inner_PayDalviVia.Location)
         CloseMain(form)
