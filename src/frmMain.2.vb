@@ -221,7 +221,7 @@ Partial Public Class frmMain
 
                 If (ctr = 9) Then
                     If (line = "empty") Then
-                        printerNames.Add("")
+                        optionsDTO.T_printerNameProperty = ""
                     Else
                         optionsDTO.T_printerNameProperty = line
                     End If
@@ -229,7 +229,7 @@ Partial Public Class frmMain
 
                 If (ctr = 10) Then
                     If (line = "empty") Then
-                        printerNames.Add("")
+                        optionsDTO.T_sentToPrinterBarProperty = ""
                     Else
                         optionsDTO.T_sentToPrinterBarProperty = line
                     End If
@@ -237,7 +237,7 @@ Partial Public Class frmMain
 
                 If (ctr = 11) Then
                     If (line = "empty") Then
-                        printerNames.Add("")
+                        optionsDTO.T_sentToPrinterPizzaProperty = ""
                     Else
                         optionsDTO.T_sentToPrinterPizzaProperty = line
                     End If
@@ -245,7 +245,7 @@ Partial Public Class frmMain
 
                 If (ctr = 12) Then
                     If (line = "empty") Then
-                        printerNames.Add("")
+                        optionsDTO.t_printerAProperty = ""
                     Else
                         optionsDTO.t_printerAProperty = line
                     End If
@@ -253,7 +253,7 @@ Partial Public Class frmMain
 
                 If (ctr = 13) Then
                     If (line = "empty") Then
-                        printerNames.Add("")
+                        optionsDTO.t_printerBProperty = ""
                     Else
                         optionsDTO.t_printerBProperty = line
                     End If
@@ -261,7 +261,7 @@ Partial Public Class frmMain
 
                 If (ctr = 14) Then
                     If (line = "empty") Then
-                        printerNames.Add("")
+                        optionsDTO.t_printerCProperty = ""
                     Else
                         optionsDTO.t_printerCProperty = line
                     End If
@@ -269,7 +269,7 @@ Partial Public Class frmMain
 
                 If (ctr = 15) Then
                     If (line = "empty") Then
-                        printerNames.Add("")
+                        optionsDTO.t_printerDProperty = ""
                     Else
                         optionsDTO.t_printerDProperty = line
                     End If
@@ -277,7 +277,7 @@ Partial Public Class frmMain
 
                 If (ctr = 16) Then
                     If (line = "empty") Then
-                        printerNames.Add("")
+                        optionsDTO.t_printerEProperty = ""
                     Else
                         optionsDTO.t_printerEProperty = line
                     End If
