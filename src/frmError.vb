@@ -1,6 +1,5 @@
 ''' <summary>
-''' Asks the user to confirm. returnClick is 1 after Okay and 2 after Cancel; Escape closes without
-''' setting it.
+''' Asks the user to confirm. returnClick is 1 after Okay and 2 after Cancel or Escape.
 ''' </summary>
 Public Class frmError
     Public Shared returnClick As Integer
@@ -8,6 +7,7 @@ Public Class frmError
     Public Sub me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Chr(27) Then
             e.Handled = True
+            returnClick = 2
             Me.Close()
         End If
     End Sub

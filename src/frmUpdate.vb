@@ -3,11 +3,12 @@ Public Class frmUpdate
 
 
     ''' <summary>
-    ''' Escape (27) closes without setting returnClick, so callers see whatever value it last held.
+    ''' Escape (27) closes as Cancel does, setting returnClick to 2.
     ''' </summary>
     Public Sub me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Chr(27) Then
             e.Handled = True
+            returnClick = 2
             Me.Close()
         End If
     End Sub
