@@ -329,6 +329,10 @@ Namespace DAO.OnlineOrdering
                                         Common.doPrint.addLogs("5- Updating Online")
                                         objDAOl.updateOnline(orderIDList)
                                     End If
+                                Else
+                                    ' Nothing went in, so the next poll takes the batch again: it is not
+                                    ' copied locally or printed until then.
+                                    Return 1
                                 End If
 
                                 If Common.Constants.isSQLInstalled = 1 Then
