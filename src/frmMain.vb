@@ -12,163 +12,24 @@ Partial Public Class frmMain
     Dim components As System.ComponentModel.IContainer
 #Enable Warning IDE1006 ' Naming Styles
 #Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn10Dollars_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents Label165 As System.Windows.Forms.Label
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn5Dollars_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btnCash_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     ''' <summary>
     ''' Typed as a TextBox despite the lbl prefix, so code must use TextBox members such as ReadOnly
     ''' rather than Label ones.
     ''' </summary>
     Friend WithEvents lblAlreadyPaid_i As System.Windows.Forms.TextBox
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_Dot_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_0_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_3_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_8_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_2_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_9_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_1_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_4_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_6_i As System.Windows.Forms.Button
-#Disable Warning IDE1006 ' Naming Styles
     Friend WithEvents btn_5_i As System.Windows.Forms.Button
     Dim isOpen As Integer = 0
     ''' <summary>
