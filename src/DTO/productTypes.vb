@@ -1,21 +1,21 @@
 Namespace DTO
 ''' <summary>
-''' Here the private fields end in "Property" while the public members use the short names, the
-''' reverse of the other DTOs. Reading or writing uN, pI and the rest goes straight to the matching
-''' field with no checks.
+''' One extra chosen for an order item, as a row of orderItemTypes. pI, tn, mi, ma and su are read
+''' nowhere, and their private fields end in "Property". Each member goes straight to its field
+''' with no checks.
 ''' </summary>
 Public Class productTypes
    
     Private pIProperty As Integer
-    Private tIProperty As Integer
-    Private tyProperty As String
-    Private tdProperty As String
+    Private t_orderItemID As Integer
+    Private t_productType As String
+    Private t_productTypeDesc As String
     Private tnProperty As String
-    Private tpProperty As String
+    Private t_charge As String
     Private miProperty As Integer
     Private maProperty As Integer
     Private suProperty As String
-    Private unProperty As Integer
+    Private t_uniqueID As Integer
 
     Public Sub New()
 
@@ -28,12 +28,12 @@ Public Class productTypes
     ''' The setters use the implicit Value parameter. Integer members start at 0 and String members
     ''' at Nothing.
     ''' </summary>
-    Public property uN() As Integer 
+    Public property t_uniqueIDProperty() As Integer 
         Get
-            Return Me.unProperty
+            Return Me.t_uniqueID
         End Get
         Set
-            Me.unProperty = Value
+            Me.t_uniqueID = Value
         End Set
     End Property    
     Public property pI() As Integer 
@@ -44,28 +44,28 @@ Public Class productTypes
             Me.pIProperty = Value
         End Set
     End Property    
-    Public property tI() As Integer 
+    Public property t_orderItemIDProperty() As Integer 
         Get
-            Return Me.tIProperty
+            Return Me.t_orderItemID
         End Get
         Set
-            Me.tIProperty = Value
+            Me.t_orderItemID = Value
         End Set
     End Property    
-    Public property ty() As String 
+    Public property t_productTypeProperty() As String 
         Get
-            Return Me.tyProperty
+            Return Me.t_productType
         End Get
         Set
-            Me.tyProperty = Value
+            Me.t_productType = Value
         End Set
     End Property    
-    Public property td() As String 
+    Public property t_productTypeDescProperty() As String 
         Get
-            Return Me.tdProperty
+            Return Me.t_productTypeDesc
         End Get
         Set
-            Me.tdProperty = Value
+            Me.t_productTypeDesc = Value
         End Set
     End Property     
     Public property tn() As String 
@@ -76,12 +76,12 @@ Public Class productTypes
             Me.tnProperty = Value
         End Set
     End Property    
-    Public property tp() As String 
+    Public property t_chargeProperty() As String 
         Get
-            Return Me.tpProperty
+            Return Me.t_charge
         End Get
         Set
-            Me.tpProperty = Value
+            Me.t_charge = Value
         End Set
     End Property    
     Public property mi() As Integer 

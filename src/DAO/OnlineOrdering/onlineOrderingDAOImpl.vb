@@ -124,11 +124,11 @@ Namespace DAO.OnlineOrdering
                         Dim thePriceTotal = 0.0
 
                         For indexA As Integer = 0 To dtOrderItemTypes.Count - 1
-                            If dtOrderItemTypes(indexA).tI = reader("ID") And dtOrderItemTypes(indexA).uN = reader("t_uniqueID") Then
-                                thePriceTotal = thePriceTotal + dtOrderItemTypes(indexA).tp
+                            If dtOrderItemTypes(indexA).t_orderItemIDProperty = reader("ID") And dtOrderItemTypes(indexA).t_uniqueIDProperty = reader("t_uniqueID") Then
+                                thePriceTotal = thePriceTotal + dtOrderItemTypes(indexA).t_chargeProperty
 
                                 Dim MoreThanOneLength As String = String.Empty
-                                MoreThanOneLength = dtOrderItemTypes(indexA).ty.Trim()
+                                MoreThanOneLength = dtOrderItemTypes(indexA).t_productTypeProperty.Trim()
 
                                 Dim resultB As String = String.Empty
                                 Try
@@ -146,9 +146,9 @@ Namespace DAO.OnlineOrdering
                                     resultB = MoreThanOneLength
                                 End Try
 
-                                If Not TheFinal = dtOrderItemTypes(indexA).td Then
+                                If Not TheFinal = dtOrderItemTypes(indexA).t_productTypeDescProperty Then
                                     Dim MoreThanOneLength1 As String
-                                    MoreThanOneLength1 = dtOrderItemTypes(indexA).td.Trim()
+                                    MoreThanOneLength1 = dtOrderItemTypes(indexA).t_productTypeDescProperty.Trim()
                                     If MoreThanOneLength1.Length > 13 Then
                                         MoreThanOneLength1 = MoreThanOneLength1.Substring(0, 13)
                                     End If
@@ -156,7 +156,7 @@ Namespace DAO.OnlineOrdering
                                 Else
                                     FinalString = FinalString & resultB & "<br>"
                                 End If
-                                TheFinal = dtOrderItemTypes(indexA).td
+                                TheFinal = dtOrderItemTypes(indexA).t_productTypeDescProperty
                             End If
                         Next
                         If Not (FinalString = "") Then FinalString = FinalString.Trim() & ""
@@ -414,11 +414,11 @@ Namespace DAO.OnlineOrdering
                 reader = command.ExecuteReader()
                 While reader.Read()
                     Dim dto As New DTO.productTypes()
-                    dto.tI = reader("t_orderItemID")
-                    dto.td = reader("t_productTypeDesc")
-                    dto.ty = reader("t_productType")
-                    dto.tp = reader("t_charge")
-                    dto.uN = reader("t_uniqueID")
+                    dto.t_orderItemIDProperty = reader("t_orderItemID")
+                    dto.t_productTypeDescProperty = reader("t_productTypeDesc")
+                    dto.t_productTypeProperty = reader("t_productType")
+                    dto.t_chargeProperty = reader("t_charge")
+                    dto.t_uniqueIDProperty = reader("t_uniqueID")
                     dtoList.Add(dto)
                 End While
             Catch ex As Exception
