@@ -40,8 +40,8 @@ Partial Public Class frmMain
         ' Box number is OrderCount minus theIndex_OnlineLogs plus one, so with a start index of 5,
         ' order 7 goes to box 3.
         If OrderCount = theIndex_OnlineLogs Then
-          Dim items_box_1 As String = ""
           Dim orderID_box_1 As String = ""
+          Dim items_box_1 As String = ""
           Dim theNotes As String = ""
           Dim updatePrinter As Integer
           Dim theName As String = String.Empty
@@ -65,7 +65,7 @@ Partial Public Class frmMain
               displayPrinter_OnlineLogs(theItems.Item(0).t_printerIDProperty, 1)
               lbl_printer_id_1_OnlineLogs.Text = theItems.Item(0).t_printerIDProperty
 
-              items_box_1 = theItems.Item(0).onlineOrderIDProperty
+              orderID_box_1 = theItems.Item(0).onlineOrderIDProperty
               ' A printed flag of 0 makes this refresh send the order to the kitchen.
               updatePrinter = theItems.Item(0).t_isPrintedProperty
               idForBox1 = theItems.Item(0).onlineOrderIDProperty
@@ -83,23 +83,23 @@ Partial Public Class frmMain
             End If
             ' Each item adds two lines, e.g. qty 2, "Burger", extras "No onion" gives "2* Burger",
             ' then "      No onion".
-            orderID_box_1 = orderID_box_1 & theItems.Item(ItemLogs).t_qtyProperty & "* " & theItems.Item(ItemLogs).t_productProperty & vbCrLf & "      " & theItems.Item(ItemLogs).t_productExtrasProperty & vbCrLf
+            items_box_1 = items_box_1 & theItems.Item(ItemLogs).t_qtyProperty & "* " & theItems.Item(ItemLogs).t_productProperty & vbCrLf & "      " & theItems.Item(ItemLogs).t_productExtrasProperty & vbCrLf
           Next
           ' The box text is the ETA, a separator, the item lines, then the order ID and customer
           ' name. Notes are kept in note1 and only go out on a reprint.
-          lbl_1_OnlineLogs.Text = lbl_1_OnlineLogs.Text & orderID_box_1 & vbCrLf & theNotes & "Order ID#: " & items_box_1 & " (" & theName & ")"
+          lbl_1_OnlineLogs.Text = lbl_1_OnlineLogs.Text & items_box_1 & vbCrLf & theNotes & "Order ID#: " & orderID_box_1 & " (" & theName & ")"
           'print "printed is 0
           If updatePrinter = 0 Then
             ' This runs only after the box label and printer ID label are filled, because
             ' printThenSetAsPrinted reads both to build and route the ticket.
-            printThenSetAsPrinted(1, items_box_1)
+            printThenSetAsPrinted(1, orderID_box_1)
           End If
 
-          lblLogs.Text &= orderID_box_1 & vbCrLf
+          lblLogs.Text &= items_box_1 & vbCrLf
 
         ElseIf OrderCount = theIndex_OnlineLogs + 1 Then
-          Dim items_box_2 As String = ""
           Dim orderID_box_2 As String = ""
+          Dim items_box_2 As String = ""
           Dim theNotes As String = ""
           Dim updatePrinter As Integer
           Dim theName As String = String.Empty
@@ -121,7 +121,7 @@ Partial Public Class frmMain
 
               displayPrinter_OnlineLogs(theItems.Item(0).t_printerIDProperty, 2)
               lbl_printer_id_2_OnlineLogs.Text = theItems.Item(0).t_printerIDProperty
-              items_box_2 = theItems.Item(0).onlineOrderIDProperty
+              orderID_box_2 = theItems.Item(0).onlineOrderIDProperty
               updatePrinter = theItems.Item(0).t_isPrintedProperty
               idForBox2 = theItems.Item(0).onlineOrderIDProperty
               Try
@@ -134,20 +134,20 @@ Partial Public Class frmMain
               End If
 
             End If
-            orderID_box_2 = orderID_box_2 & theItems.Item(ItemLogs).t_qtyProperty & "* " & theItems.Item(ItemLogs).t_productProperty & vbCrLf & "      " & theItems.Item(ItemLogs).t_productExtrasProperty & vbCrLf
+            items_box_2 = items_box_2 & theItems.Item(ItemLogs).t_qtyProperty & "* " & theItems.Item(ItemLogs).t_productProperty & vbCrLf & "      " & theItems.Item(ItemLogs).t_productExtrasProperty & vbCrLf
           Next
 
-          lbl_2_OnlineLogs.Text = lbl_2_OnlineLogs.Text & orderID_box_2 & vbCrLf & theNotes & "Order ID#: " & items_box_2 & " (" & theName & ")"
+          lbl_2_OnlineLogs.Text = lbl_2_OnlineLogs.Text & items_box_2 & vbCrLf & theNotes & "Order ID#: " & orderID_box_2 & " (" & theName & ")"
           'print "printed is 0
           If updatePrinter = 0 Then
-            printThenSetAsPrinted(2, items_box_2)
+            printThenSetAsPrinted(2, orderID_box_2)
           End If
-          lblLogs.Text &= orderID_box_2 & vbCrLf
+          lblLogs.Text &= items_box_2 & vbCrLf
 
 
         ElseIf OrderCount = theIndex_OnlineLogs + 2 Then
-          Dim items_box_3 As String = ""
           Dim orderID_box_3 As String = ""
+          Dim items_box_3 As String = ""
           Dim theNotes As String = ""
           Dim updatePrinter As Integer
           Dim theName As String = String.Empty
@@ -169,7 +169,7 @@ Partial Public Class frmMain
 
               displayPrinter_OnlineLogs(theItems.Item(0).t_printerIDProperty, 3)
               lbl_printer_id_3_OnlineLogs.Text = theItems.Item(0).t_printerIDProperty
-              items_box_3 = theItems.Item(0).onlineOrderIDProperty
+              orderID_box_3 = theItems.Item(0).onlineOrderIDProperty
               updatePrinter = theItems.Item(0).t_isPrintedProperty
               idForBox3 = theItems.Item(0).onlineOrderIDProperty
               Try
@@ -182,19 +182,19 @@ Partial Public Class frmMain
               End If
 
             End If
-            orderID_box_3 = orderID_box_3 & theItems.Item(ItemLogs).t_qtyProperty & "* " & theItems.Item(ItemLogs).t_productProperty & vbCrLf & "      " & theItems.Item(ItemLogs).t_productExtrasProperty & vbCrLf
+            items_box_3 = items_box_3 & theItems.Item(ItemLogs).t_qtyProperty & "* " & theItems.Item(ItemLogs).t_productProperty & vbCrLf & "      " & theItems.Item(ItemLogs).t_productExtrasProperty & vbCrLf
           Next
-          lbl_3_OnlineLogs.Text = lbl_3_OnlineLogs.Text & orderID_box_3 & vbCrLf & theNotes & "Order ID#: " & items_box_3 & " (" & theName & ")"
+          lbl_3_OnlineLogs.Text = lbl_3_OnlineLogs.Text & items_box_3 & vbCrLf & theNotes & "Order ID#: " & orderID_box_3 & " (" & theName & ")"
 
           'print "printed is 0
           If updatePrinter = 0 Then
-            printThenSetAsPrinted(3, items_box_3)
+            printThenSetAsPrinted(3, orderID_box_3)
           End If
-          lblLogs.Text &= orderID_box_3 & vbCrLf
+          lblLogs.Text &= items_box_3 & vbCrLf
 
         ElseIf OrderCount = theIndex_OnlineLogs + 3 Then
-          Dim items_box_4 As String = ""
           Dim orderID_box_4 As String = ""
+          Dim items_box_4 As String = ""
           Dim theNotes As String = ""
           Dim updatePrinter As Integer
           Dim theName As String = String.Empty
@@ -216,7 +216,7 @@ Partial Public Class frmMain
 
               displayPrinter_OnlineLogs(theItems.Item(0).t_printerIDProperty, 4)
               lbl_printer_id_4_OnlineLogs.Text = theItems.Item(0).t_printerIDProperty
-              items_box_4 = theItems.Item(0).onlineOrderIDProperty
+              orderID_box_4 = theItems.Item(0).onlineOrderIDProperty
               updatePrinter = theItems.Item(0).t_isPrintedProperty
               idForBox4 = theItems.Item(0).onlineOrderIDProperty
               Try
@@ -229,14 +229,14 @@ Partial Public Class frmMain
               End If
 
             End If
-            orderID_box_4 = orderID_box_4 & theItems.Item(ItemLogs).t_qtyProperty & "* " & theItems.Item(ItemLogs).t_productProperty & vbCrLf & "      " & theItems.Item(ItemLogs).t_productExtrasProperty & vbCrLf
+            items_box_4 = items_box_4 & theItems.Item(ItemLogs).t_qtyProperty & "* " & theItems.Item(ItemLogs).t_productProperty & vbCrLf & "      " & theItems.Item(ItemLogs).t_productExtrasProperty & vbCrLf
           Next
-          lbl_4_OnlineLogs.Text = lbl_4_OnlineLogs.Text & orderID_box_4 & vbCrLf & theNotes & "Order ID#: " & items_box_4 & " (" & theName & ")"
+          lbl_4_OnlineLogs.Text = lbl_4_OnlineLogs.Text & items_box_4 & vbCrLf & theNotes & "Order ID#: " & orderID_box_4 & " (" & theName & ")"
           'print "printed is 0
           If updatePrinter = 0 Then
-            printThenSetAsPrinted(4, items_box_4)
+            printThenSetAsPrinted(4, orderID_box_4)
           End If
-          lblLogs.Text &= orderID_box_4 & vbCrLf
+          lblLogs.Text &= items_box_4 & vbCrLf
         End If
 
       Next
