@@ -8,7 +8,7 @@ Partial Class frmMain
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmMain))
-        Me.carTray = New System.Windows.Forms.NotifyIcon(Me.components)
+        Me.trayIcon = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.btnDoEnd = New System.Windows.Forms.Button()
         Me.btnDoStart = New System.Windows.Forms.Button()
         Me.xPanel_OnlineLogs = New System.Windows.Forms.Panel()
@@ -173,10 +173,10 @@ Partial Class frmMain
         CType(Me.btn2Dollars_i, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'carTray
+        'trayIcon
         '
-        Me.carTray.Icon = CType(resources.GetObject("carTray.Icon"), System.Drawing.Icon)
-        Me.carTray.Text = "Dalvivia Integration Service"
+        Me.trayIcon.Icon = CType(resources.GetObject("trayIcon.Icon"), System.Drawing.Icon)
+        Me.trayIcon.Text = "Dalvivia Integration Service"
         '
         'btnDoEnd
         '

@@ -833,7 +833,7 @@ Partial Public Class frmMain
         doPrint.printReceipt()
     End Sub
 
-    Public Delegate Sub delOpenMeLogin()
+    Public Delegate Sub delDoPoll()
 #End Region
 
 

@@ -45,11 +45,11 @@ Partial Public Class frmMain
         Catch ex As Exception
 
         End Try
-        carTray.ShowBalloonTip(2, "Program Status", "Dalvivia Service is stopping...", ToolTipIcon.Info)
+        trayIcon.ShowBalloonTip(2, "Program Status", "Dalvivia Service is stopping...", ToolTipIcon.Info)
         End
     End Sub
 
-    Private Sub POSControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Location = New Point(0, 0)
         IsProcessRunning()
@@ -75,7 +75,7 @@ Partial Public Class frmMain
     Private Sub btnDoStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDoStart.Click
         ' Keeps a second click from starting another polling thread.
         If (isOpen = 1) Then
-            carTray.ShowBalloonTip(2, "Already Running", "Dalvivia is already running...", ToolTipIcon.Info)
+            trayIcon.ShowBalloonTip(2, "Already Running", "Dalvivia is already running...", ToolTipIcon.Info)
             goToTray()
         Else
             If (checkIfDalviViaEnabled() > 0) Then
@@ -99,11 +99,11 @@ Partial Public Class frmMain
                     loopThread.Start()
 
                 Catch ex As ServiceModel.CommunicationException
-                    carTray.ShowBalloonTip(2, "Program Status Error", ex.Message, ToolTipIcon.Error)
+                    trayIcon.ShowBalloonTip(2, "Program Status Error", ex.Message, ToolTipIcon.Error)
                     isOpen = 0
                 End Try
             Catch ex As Exception
-                carTray.ShowBalloonTip(2, "Program Status Error", ex.Message, ToolTipIcon.Error)
+                trayIcon.ShowBalloonTip(2, "Program Status Error", ex.Message, ToolTipIcon.Error)
                 isOpen = 0
             End Try
 
@@ -160,15 +160,15 @@ Partial Public Class frmMain
         Return getOnlineID
     End Function
 
-    Private Sub DalviViaPOSControl_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub frmMain_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Minimizing hides the form to the tray instead of the taskbar.
         If (Me.WindowState = FormWindowState.Minimized) Then
             goToTray()
-            carTray.ShowBalloonTip(2, "Dalvivia Running..", "Dalvivia Service is still running in the background ..", ToolTipIcon.Info)
+            trayIcon.ShowBalloonTip(2, "Dalvivia Running..", "Dalvivia Service is still running in the background ..", ToolTipIcon.Info)
         End If
     End Sub
 
-    Private Sub carTray_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles carTray.Click
+    Private Sub trayIcon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trayIcon.Click
         Me.Visible = True
         WindowState = FormWindowState.Maximized
     End Sub
@@ -346,7 +346,7 @@ Partial Public Class frmMain
 
     Public Sub goToTray()
         Me.Hide()
-        carTray.Visible = True
+        trayIcon.Visible = True
     End Sub
 
     ''' <summary>
@@ -355,16 +355,16 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub keepLooping()
         While (1 = 1)
-            openMeLogin()
+            doPoll()
             System.Threading.Thread.Sleep(21000)
         End While
     End Sub
 
-    Public Sub openMeLogin()
+    Public Sub doPoll()
         ' Called from the polling thread. Invoke runs this on the UI thread and blocks until it
         ' returns, so the work never overlaps with the next pass.
         If Me.InvokeRequired Then
-            Dim d As New delOpenMeLogin(AddressOf openMeLogin)
+            Dim d As New delDoPoll(AddressOf doPoll)
             Me.Invoke(d)
         Else
             ' Errors are swallowed so one failed pass does not stop the polling loop.

@@ -1,7 +1,7 @@
 Partial Class frmMain
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents carTray As System.Windows.Forms.NotifyIcon
+    Friend WithEvents trayIcon As System.Windows.Forms.NotifyIcon
     Friend WithEvents btnDoEnd As System.Windows.Forms.Button
     Friend WithEvents btnDoStart As System.Windows.Forms.Button
     Friend WithEvents xPanel_OnlineLogs As System.Windows.Forms.Panel

@@ -44,10 +44,10 @@ Public Class MainFormTests
 
         form.btnDoStart.PerformClick()
         Assert.False(form.Visible)
-        Assert.True(form.carTray.Visible)
+        Assert.True(form.trayIcon.Visible)
 
         ' A NotifyIcon has no PerformClick: raise its Click as a click on the icon does.
-        GetType(NotifyIcon).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.carTray, {EventArgs.Empty})
+        GetType(NotifyIcon).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.trayIcon, {EventArgs.Empty})
         PumpUntil(Function() form.Visible AndAlso form.Bounds = Screen.PrimaryScreen.Bounds, 5)
         CloseMain(form)
     End Sub
@@ -118,7 +118,7 @@ Public Class MainFormTests
         Dim form = OpenMain()
         form.btnMinimize.PerformClick()
         PumpUntil(Function() Not form.Visible, 5)
-        Assert.True(form.carTray.Visible)
+        Assert.True(form.trayIcon.Visible)
 
         CloseMain(form)
     End Sub

@@ -30,7 +30,7 @@ Public Class OnlineOrderTests
         Assert.Contains("TOTAL (inc GST): $27.50", receipt)
         Assert.Contains("8- Printing invoice: " & orderID, Logs())
 
-        form.openMeLogin()
+        form.doPoll()
         Assert.Equal(1, Count(Online, "onlineOrdersElrodexIntegration", "onlineOrderID", orderID))
         Assert.Equal("", Printed("default"))
         CloseMain(form)
@@ -73,11 +73,11 @@ Public Class OnlineOrderTests
         ' A folder in the way of the FOH printer's file: its print fails.
         Dim foh = Path.Combine(Folder, "printers", "FOH.txt")
         Directory.CreateDirectory(foh)
-        form.openMeLogin()
+        form.doPoll()
         Assert.Equal(0, CInt(Sql(Online, "select t_isProcessedInStore from onlineOrdersElrodexIntegration where onlineOrderID = @p0", orderID)))
 
         Directory.Delete(foh)
-        form.openMeLogin()
+        form.doPoll()
         Assert.Contains("Order ID#: " & orderID, Printed("FOH"))
         Assert.Equal(1, CInt(Sql(Online, "select t_isProcessedInStore from onlineOrdersElrodexIntegration where onlineOrderID = @p0", orderID)))
         CloseMain(form)

@@ -123,7 +123,7 @@ Public Module TestShop
         StopPolling(form)
         form.Hide()
         ' Mono's NotifyIcon does not join the form's container, so the form's Dispose leaves it.
-        form.carTray.Dispose()
+        form.trayIcon.Dispose()
         form.Dispose()
         Application.DoEvents()
         ' Finalizers that reach X run now, while the display is still open, not at exit.
