@@ -24,7 +24,7 @@ Partial Public Class frmMain
       lblLogs.text = ""
       'pull logs for the store and and the given "id"
       Dim getOrders As ObbeVan.DAO.OnlineOrdering.onlineOrderingDAOImpl = New ObbeVan.DAO.OnlineOrdering.onlineOrderingDAOImpl()
-      Dim onlineOrders As List(Of List(Of onlineKitchenLogDTO)) = New List(Of List(Of onlineKitchenLogDTO))()
+      Dim onlineOrders As List(Of List(Of onlineKitchenLogDTO))
 
       ' Each inner list is one order and holds one row per item.
       onlineOrders = getOrders.getOnlineOrdersKitchenLogs()
@@ -47,7 +47,7 @@ Partial Public Class frmMain
           Dim theName As String = String.Empty
           For ItemLogs = 0 To onlineOrders(OrderCount).Count - 1
             'click box 1
-            Dim theItems As List(Of onlineKitchenLogDTO) = New List(Of onlineKitchenLogDTO)
+            Dim theItems As List(Of onlineKitchenLogDTO)
             theItems = onlineOrders(OrderCount)
             If ItemLogs = 0 Then
               ' Every row in an order carries the same order-level fields, so the header, printer
@@ -105,7 +105,7 @@ Partial Public Class frmMain
           Dim theName As String = String.Empty
           For ItemLogs = 0 To onlineOrders(OrderCount).Count - 1
             'click box 2
-            Dim theItems As List(Of onlineKitchenLogDTO) = New List(Of onlineKitchenLogDTO)
+            Dim theItems As List(Of onlineKitchenLogDTO)
             theItems = onlineOrders(OrderCount)
             If ItemLogs = 0 Then
               lbl_inv_2_OnlineLogs.Text = "Online ID #:" & theItems.Item(0).onlineOrderIDProperty
@@ -153,7 +153,7 @@ Partial Public Class frmMain
           Dim theName As String = String.Empty
           For ItemLogs = 0 To onlineOrders(OrderCount).Count - 1
             'click box 3
-            Dim theItems As List(Of onlineKitchenLogDTO) = New List(Of onlineKitchenLogDTO)
+            Dim theItems As List(Of onlineKitchenLogDTO)
             theItems = onlineOrders(OrderCount)
             If ItemLogs = 0 Then
               lbl_inv_3_OnlineLogs.Text = "Online ID #:" & theItems.Item(0).onlineOrderIDProperty
@@ -200,7 +200,7 @@ Partial Public Class frmMain
           Dim theName As String = String.Empty
           For ItemLogs = 0 To onlineOrders(OrderCount).Count - 1
             'click box 4
-            Dim theItems As List(Of onlineKitchenLogDTO) = New List(Of onlineKitchenLogDTO)
+            Dim theItems As List(Of onlineKitchenLogDTO)
             theItems = onlineOrders(OrderCount)
             If ItemLogs = 0 Then
               lbl_inv_4_OnlineLogs.Text = "Online ID #:" & theItems.Item(0).onlineOrderIDProperty
@@ -336,7 +336,7 @@ Partial Public Class frmMain
     Dim doSetPrinted As ObbeVan.DAO.OnlineOrdering.onlineOrderingDAOImpl
     doSetPrinted = New ObbeVan.DAO.OnlineOrdering.onlineOrderingDAOImpl
     If theIndex = 1 Then
-      Dim whichLabel As New Label
+      Dim whichLabel As Label
       Dim GOTPrinterID As Integer
       ' CInt needs the printer ID label to hold a whole number. doRefresh_OnlineLogs sets it for
       ' the box before calling here.
@@ -362,7 +362,7 @@ Partial Public Class frmMain
       Common.doPrint.printReceipt_DTO = receiptDcol
       If Common.doPrint.printReceipt_Kitchen(GOTPrinterID) = 0 Then Exit Sub
     ElseIf theIndex = 2 Then
-      Dim whichLabel As New Label
+      Dim whichLabel As Label
       Dim GOTPrinterID As Integer
       GOTPrinterID = CInt(lbl_printer_id_2_OnlineLogs.Text)
 
@@ -380,7 +380,7 @@ Partial Public Class frmMain
       If Common.doPrint.printReceipt_Kitchen(GOTPrinterID) = 0 Then Exit Sub
 
     ElseIf theIndex = 3 Then
-      Dim whichLabel As New Label
+      Dim whichLabel As Label
       Dim GOTPrinterID As Integer
       GOTPrinterID = CInt(lbl_printer_id_3_OnlineLogs.Text)
 
@@ -397,7 +397,7 @@ Partial Public Class frmMain
       Common.doPrint.printReceipt_DTO = receiptDcol
       If Common.doPrint.printReceipt_Kitchen(GOTPrinterID) = 0 Then Exit Sub
     ElseIf theIndex = 4 Then
-      Dim whichLabel As New Label
+      Dim whichLabel As Label
       Dim GOTPrinterID As Integer
       GOTPrinterID = CInt(lbl_printer_id_4_OnlineLogs.Text)
 
@@ -438,7 +438,7 @@ Partial Public Class frmMain
     If frmError.returnClick = 2 Then
       Exit Sub
     End If
-    Dim whichLabel As New Label
+    Dim whichLabel As Label
     Dim GOTPrinterID As Integer
     GOTPrinterID = CInt(lbl_printer_id_1_OnlineLogs.Text)
 
@@ -469,7 +469,7 @@ Partial Public Class frmMain
     If frmError.returnClick = 2 Then
       Exit Sub
     End If
-    Dim whichLabel As New Label
+    Dim whichLabel As Label
     Dim GOTPrinterID As Integer
     GOTPrinterID = CInt(lbl_printer_id_2_OnlineLogs.Text)
 
@@ -496,7 +496,7 @@ Partial Public Class frmMain
     If frmError.returnClick = 2 Then
       Exit Sub
     End If
-    Dim whichLabel As New Label
+    Dim whichLabel As Label
     Dim GOTPrinterID As Integer
     GOTPrinterID = CInt(lbl_printer_id_3_OnlineLogs.Text)
 
@@ -523,7 +523,7 @@ Partial Public Class frmMain
     If frmError.returnClick = 2 Then
       Exit Sub
     End If
-    Dim whichLabel As New Label
+    Dim whichLabel As Label
     Dim GOTPrinterID As Integer
     GOTPrinterID = CInt(lbl_printer_id_4_OnlineLogs.Text)
 

@@ -98,18 +98,18 @@ Partial Public Class frmMain
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub doTillReport()
-        Dim theReport As New List(Of Double)
+        Dim theReport As List(Of Double)
         Dim aDAO As New ObbeVan.DAO.OnlineOrdering.onlineOrderingDAOImpl
 
         theReport = aDAO.getTillReport()
         ' The report must hold exactly four amounts, one per tender type. Any other count leaves
         ' the labels as they were. lblPay5 shows the sum of the four.
         If theReport.Count = 4 Then
-            lblPay1.Text = String.Format("{0:C}", CDbl(theReport(0)))
-            lblPay2.Text = String.Format("{0:C}", CDbl(theReport(1)))
-            lblPay3.Text = String.Format("{0:C}", CDbl(theReport(2)))
-            lblPay4.Text = String.Format("{0:C}", CDbl(theReport(3)))
-            lblPay5.Text = String.Format("{0:C}", CDbl(theReport(0) + theReport(1) + theReport(2) + theReport(3)))
+            lblPay1.Text = String.Format("{0:C}", theReport(0))
+            lblPay2.Text = String.Format("{0:C}", theReport(1))
+            lblPay3.Text = String.Format("{0:C}", theReport(2))
+            lblPay4.Text = String.Format("{0:C}", theReport(3))
+            lblPay5.Text = String.Format("{0:C}", theReport(0) + theReport(1) + theReport(2) + theReport(3))
         End If
 
     End Sub
@@ -826,7 +826,7 @@ Partial Public Class frmMain
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
 
         Dim theDAO As New DAO.OnlineOrdering.onlineOrderingDAOImpl
-        Dim theList As New List(Of DTO.Printing.printOrderSmallDTO)
+        Dim theList As List(Of DTO.Printing.printOrderSmallDTO)
         ' Prints the order for the box last chosen with an invoice button.
         theList = theDAO.printOnlineOrder(boxID)
         doPrint.printReceipt_DTO = theList

@@ -35,16 +35,14 @@ Public Class doPrint
         Try
             Using printOrderSmallReceipt As New printOrderSmall
                 printOrderSmallReceipt.SetDataSource(printReceipt_DTO)
-                Dim X As CrystalDecisions.CrystalReports.Engine.TextObject = printOrderSmallReceipt.ReportDefinition.ReportObjects("txt7")
                 ' Wraps the text as a Crystal string literal and turns each literal "\r\n" sequence
                 ' into a chr(10) join, e.g. "A\r\nB" becomes 'A' + chr(10) + 'B'. Formula indexes 0 to
                 ' 2 follow the formula order in the report.
                 printOrderSmallReceipt.DataDefinition.FormulaFields(1).Text = "'" & printReceipt_DTO(0).TheLineProperty.Replace("\r\n", "' + chr(10) + '") & "'"
 
-                Dim X1 As CrystalDecisions.CrystalReports.Engine.TextObject = printOrderSmallReceipt.ReportDefinition.ReportObjects("txt15")
                 printOrderSmallReceipt.DataDefinition.FormulaFields(0).Text = "'" & printReceipt_DTO(0).TheLinePriceProperty.Replace("\r\n", "' + chr(10) + '") & "'"
 
-                Dim X2 As CrystalDecisions.CrystalReports.Engine.FieldObject = printOrderSmallReceipt.ReportDefinition.ReportObjects("t_dockerOffer")
+                Dim offerField As CrystalDecisions.CrystalReports.Engine.FieldObject = printOrderSmallReceipt.ReportDefinition.ReportObjects("t_dockerOffer")
                 ' Doubling single quotes first keeps an apostrophe in the docket text from ending the
                 ' literal early.
                 printOrderSmallReceipt.DataDefinition.FormulaFields(2).Text = "'" & printReceipt_DTO(0).t_docketInformationProperty.Replace("'", "''").Replace("\r\n", "' + chr(10) + '") & "'"
@@ -53,7 +51,7 @@ Public Class doPrint
                 If printReceipt_DTO(0).t_lineVisibleProperty = 0 Then
                     Dim line As CrystalDecisions.CrystalReports.Engine.LineObject = printOrderSmallReceipt.ReportDefinition.ReportObjects("Line1")
                     line.Right = 0
-                    X2.Width = 0
+                    offerField.Width = 0
                 End If
                 ' One copy, uncollated, page range 0 to 2.
                 printOrderSmallReceipt.PrintToPrinter(1, False, 0, 2)
@@ -78,28 +76,28 @@ Public Class doPrint
                 If printReceipt_DTO(0).TheLineProperty <> "" Then
                     Using printOrderSmallKitchenReceipt As New printOrderSmallKitchen
                         printOrderSmallKitchenReceipt.SetDataSource(printReceipt_DTO)
-                        Dim X As CrystalDecisions.CrystalReports.Engine.TextObject = printOrderSmallKitchenReceipt.ReportDefinition.ReportObjects("txt7")
+                        Dim linesText As CrystalDecisions.CrystalReports.Engine.TextObject = printOrderSmallKitchenReceipt.ReportDefinition.ReportObjects("txt7")
                         printOrderSmallKitchenReceipt.DataDefinition.FormulaFields(0).Text = "'" & printReceipt_DTO(0).TheLineProperty.Replace("\r\n", "' + chr(10) + '") & "'"
                         ' Business-name checks run in order and the first match sets the font. Only
                         ' the last branch requires t_fontProperty above 12.
                         If Constants.invoiceDTO.t_businessNameProperty.ToUpper.Contains("YOUNG MANDARIN") Then
-                            Dim theFontSize As Single = X.Font.Size
+                            Dim theFontSize As Single = linesText.Font.Size
                             theFontSize = theFontSize + 6
-                            X.ApplyFont(New Font(X.Font.Name, theFontSize, X.Font.Style, X.Font.Unit))
+                            linesText.ApplyFont(New Font(linesText.Font.Name, theFontSize, linesText.Font.Style, linesText.Font.Unit))
                         ElseIf Constants.invoiceDTO.t_businessNameProperty.ToUpper.Contains("VOLCANO") Or Constants.invoiceDTO.t_businessNameProperty.ToUpper.Contains("DISTILLERY WOODFIRE") Or Constants.invoiceDTO.t_businessNameProperty.ToUpper.Contains("SHANGHAI NOOO DUMPLING CHAT") Then
-                            Dim theFontSize As Single = X.Font.Size
+                            Dim theFontSize As Single = linesText.Font.Size
                             ' Adds t_fontProperty minus 12 even when it is below 12, so font 10 on 9pt
                             ' text gives 7pt, and the style is forced to Regular.
-                            theFontSize = theFontSize + ((Constants.otherSettings.t_fontProperty - 12) + 0.0F)
-                            X.ApplyFont(New Font(X.Font.Name, theFontSize, FontStyle.Regular, X.Font.Unit))
+                            theFontSize = theFontSize + (Constants.otherSettings.t_fontProperty - 12)
+                            linesText.ApplyFont(New Font(linesText.Font.Name, theFontSize, FontStyle.Regular, linesText.Font.Unit))
                         ElseIf Constants.invoiceDTO.t_businessNameProperty.ToUpper.Contains("CALTEX") Then
                             Dim theFontSize As Single = 10
-                            X.ApplyFont(New Font(X.Font.Name, theFontSize, X.Font.Style, X.Font.Unit))
+                            linesText.ApplyFont(New Font(linesText.Font.Name, theFontSize, linesText.Font.Style, linesText.Font.Unit))
                         ElseIf Constants.otherSettings.t_fontProperty > 12 Then
-                            Dim theFontSize As Single = X.Font.Size
+                            Dim theFontSize As Single = linesText.Font.Size
                             ' Font 15 on 9pt text gives 12pt.
-                            theFontSize = theFontSize + ((Constants.otherSettings.t_fontProperty - 12) + 0.0F)
-                            X.ApplyFont(New Font(X.Font.Name, theFontSize, X.Font.Style, X.Font.Unit))
+                            theFontSize = theFontSize + (Constants.otherSettings.t_fontProperty - 12)
+                            linesText.ApplyFont(New Font(linesText.Font.Name, theFontSize, linesText.Font.Style, linesText.Font.Unit))
                         End If
                         ' An empty or "NETWORK" setting leaves the report's own printer in place. IDs
                         ' outside 0 to 7 also keep it, and the docket still prints below; -1 prints

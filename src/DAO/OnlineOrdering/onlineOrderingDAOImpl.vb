@@ -352,7 +352,7 @@ Namespace DAO.OnlineOrdering
                                     If Common.Constants.DalviVia = 25027 Then
                                     Else
                                         Common.doPrint.addLogs("8- Printing invoice: " & orderIDList(j))
-                                        Dim printReceipt_DTO1 As List(Of DTO.Printing.printOrderSmallDTO) = New List(Of DTO.Printing.printOrderSmallDTO)
+                                        Dim printReceipt_DTO1 As List(Of DTO.Printing.printOrderSmallDTO)
                                         printReceipt_DTO1 = objDAOl.printOnlineOrder(orderIDList(j))
                                         Common.doPrint.printReceipt_DTO = printReceipt_DTO1
                                         Common.doPrint.printReceipt()
@@ -758,11 +758,10 @@ Namespace DAO.OnlineOrdering
         Public Function printOnlineOrder(onlineOrderID As Integer) As List(Of DTO.Printing.printOrderSmallDTO) Implements onlineOrderingDAO.printOnlineOrder
             Dim accountRemaining As Double
 
-            Dim dtList As List(Of DTO.Order.orderItemsDTO) = New List(Of DTO.Order.orderItemsDTO)
+            Dim dtList As List(Of DTO.Order.orderItemsDTO)
             Dim onlineOrderDTO As DTO.OnlineOrdering.onlineOrderDTO
             dtList = getOrderItems(onlineOrderID)
 
-            onlineOrderDTO = New DTO.OnlineOrdering.onlineOrderDTO
             onlineOrderDTO = getOrder(onlineOrderID)
 
             Dim printReceipt_DTO As List(Of DTO.Printing.printOrderSmallDTO) = New List(Of DTO.Printing.printOrderSmallDTO)
