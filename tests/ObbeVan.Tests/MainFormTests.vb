@@ -3,7 +3,8 @@ Imports System.Threading
 Imports ObbeVan.Common
 
 ''' <summary>
-''' Jobs 1, 2, 10 and 11 on the main window, in this process.
+''' The main window in this process: opening, Start Service with the registry and settings, the
+''' SMS invite keypad and the tray.
 ''' </summary>
 Public Class MainFormTests
 

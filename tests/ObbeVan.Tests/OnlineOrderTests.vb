@@ -2,8 +2,9 @@ Imports ObbeVan.Common
 Imports ObbeVan.DAO.OnlineOrdering
 
 ''' <summary>
-''' Jobs 3 to 7 through the main window, against the SQL Server stand-in, then the rules of the
-''' DAO that they rest on. Each test has a store of its own.
+''' Polling, copying, printing, the order boxes, paging, reprint and the till report through the main
+''' window, against the SQL Server stand-in, then the rules of the DAO that they rest on. Each test
+''' has a store of its own.
 ''' </summary>
 Public Class OnlineOrderTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 8 and 9: paying an order in cash on the pay panel, and its receipt; then the 5-cent
+''' Paying an order in cash on the pay panel, and its receipt; then the 5-cent
 ''' rounding that the change rests on.
 ''' </summary>
 Public Class PayTests

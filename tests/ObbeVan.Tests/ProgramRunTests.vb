@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Runs ObbeVan.exe as its own process, clicking it with xdotool, for what ends the program: End
-''' (job 11) and a missing or bad settings file (job 2).
+''' and a missing or bad settings file.
 ''' </summary>
 Public Class ProgramRunTests
 
