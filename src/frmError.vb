@@ -5,7 +5,7 @@ Public Class frmError
     Public Shared returnClick As Integer
 
     Public Sub me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             e.Handled = True
             returnClick = 2
             Me.Close()

@@ -4,7 +4,7 @@
 Public Class frmInformation
 
     Public Sub me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             e.Handled = True
             Me.Close()
         End If

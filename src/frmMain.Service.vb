@@ -149,11 +149,11 @@ Partial Public Class frmMain
             ' "." and an empty server IP both connect to the RENROVIA instance on the user's
             ' domain name. Any other value is used as the host.
             If (getServerIp = ".") Then
-                Constants.dbConnectionString = "Data Source=" & Environment.UserDomainName.ToString & "\RENROVIA;Initial Catalog=renroVia;Persist Security Info=True;User ID=sa;Password=YOUR_DB_PASSWORD"
+                Constants.dbConnectionString = "Data Source=" & Environment.UserDomainName & "\RENROVIA;Initial Catalog=renroVia;Persist Security Info=True;User ID=sa;Password=YOUR_DB_PASSWORD"
             ElseIf (Not (getServerIp = "")) Then
                 Constants.dbConnectionString = "Data Source=" & getServerIp & "\RENROVIA;Initial Catalog=renroVia;Persist Security Info=True;User ID=sa;Password=YOUR_DB_PASSWORD"
             Else
-                Constants.dbConnectionString = "Data Source=" & Environment.UserDomainName.ToString & "\RENROVIA;Initial Catalog=renroVia;Persist Security Info=True;User ID=sa;Password=YOUR_DB_PASSWORD"
+                Constants.dbConnectionString = "Data Source=" & Environment.UserDomainName & "\RENROVIA;Initial Catalog=renroVia;Persist Security Info=True;User ID=sa;Password=YOUR_DB_PASSWORD"
             End If
         End If
         ' When no positive ID is found, the connection string is left unchanged.

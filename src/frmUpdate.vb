@@ -3,10 +3,10 @@ Public Class frmUpdate
 
 
     ''' <summary>
-    ''' Escape (27) closes as Cancel does, setting returnClick to 2.
+    ''' Escape closes as Cancel does, setting returnClick to 2.
     ''' </summary>
     Public Sub me_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             e.Handled = True
             returnClick = 2
             Me.Close()

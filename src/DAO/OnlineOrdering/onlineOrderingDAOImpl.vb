@@ -280,7 +280,7 @@ Namespace DAO.OnlineOrdering
                                     For j As Integer = 0 To onlineOrderItemsA.Count - 1
                                         If onlineOrderItemsA(j).onlineOrderIDProperty = onlineOrders(i).onlineOrderIDProperty Then
 
-                                            kitchenLogs = kitchenLogs & "\r\n" & onlineOrderItemsA(j).t_qtyProperty & "* " & sqlText(onlineOrderItemsA(j).t_productProperty.ToString()).Replace("<br>", "\r\n") & "" & vbCrLf & "      " & sqlText(onlineOrderItemsA(j).t_productExtrasProperty).Replace("<br>", "\r\n")
+                                            kitchenLogs = kitchenLogs & "\r\n" & onlineOrderItemsA(j).t_qtyProperty & "* " & sqlText(onlineOrderItemsA(j).t_productProperty).Replace("<br>", "\r\n") & "" & vbCrLf & "      " & sqlText(onlineOrderItemsA(j).t_productExtrasProperty).Replace("<br>", "\r\n")
                                         End If
                                     Next
 
@@ -509,7 +509,7 @@ Namespace DAO.OnlineOrdering
         Function removeDollars(theString As String) As String
             Dim myString As String = ""
             Try
-                myString = theString.ToString().Replace(" $0.25", "").Replace(" $0.50", "").Replace(" $0.75", "").Replace(" $1.00", "").Replace(" $1.25", "").Replace(" $1.50", "").Replace(" $1.75", "").Replace(" $2.00", "").Replace(" $2.25", "").Replace(" $2.50", "").Replace(" $2.75", "").Replace(" $3.00", "").Replace(" $3.25", "").Replace(" $3.50", "").Replace(" $3.75", "").Replace(" $4.00", "").Replace(" $4.25", "").Replace(" $4.50", "").Replace(" $4.75", "").Replace(" $5.00", "").Replace(" $5.25", "").Replace(" $5.50", "").Replace(" $5.75", "").Replace(" $6.00", "").Replace(" $6.25", "").Replace(" $6.50", "").Replace(" $6.75", "")
+                myString = theString.Replace(" $0.25", "").Replace(" $0.50", "").Replace(" $0.75", "").Replace(" $1.00", "").Replace(" $1.25", "").Replace(" $1.50", "").Replace(" $1.75", "").Replace(" $2.00", "").Replace(" $2.25", "").Replace(" $2.50", "").Replace(" $2.75", "").Replace(" $3.00", "").Replace(" $3.25", "").Replace(" $3.50", "").Replace(" $3.75", "").Replace(" $4.00", "").Replace(" $4.25", "").Replace(" $4.50", "").Replace(" $4.75", "").Replace(" $5.00", "").Replace(" $5.25", "").Replace(" $5.50", "").Replace(" $5.75", "").Replace(" $6.00", "").Replace(" $6.25", "").Replace(" $6.50", "").Replace(" $6.75", "")
             Catch ex As Exception
                 myString = theString
             End Try
@@ -841,7 +841,7 @@ Namespace DAO.OnlineOrdering
 
                     For k As Integer = 0 To lineArrayList.Count - 1
                         tempString = ""
-                        label = shrinkLabel(lineArrayList(k).ToString())
+                        label = shrinkLabel(lineArrayList(k))
 
                         For y = 0 To label.Count - 1
                             If label.Substring(y, 1) = Chr(10) Then
@@ -860,7 +860,7 @@ Namespace DAO.OnlineOrdering
                     Next
 
                     For j As Integer = 0 To finalList.Count - 1
-                        thisString = finalList(j).ToString().Trim()
+                        thisString = finalList(j).Trim()
                         If thisString.Length <= 36 Then
                             If j = 0 Then
                                 TheLine = Trim(thisString)
