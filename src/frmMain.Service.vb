@@ -46,6 +46,7 @@ Partial Public Class frmMain
 
         End Try
         trayIcon.ShowBalloonTip(2, "Program Status", "Dalvivia Service is stopping...", ToolTipIcon.Info)
+        trayIcon.Dispose()
         End
     End Sub
 
